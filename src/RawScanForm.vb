@@ -1,0 +1,31 @@
+Public Class RawScanForm
+
+    Private Sub SourceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    End Sub
+
+    Private Sub RawScanForm_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        ' The form owns the shown image and frees it on close; one must be assigned, and callers
+        ' must not reuse it.
+        PictureBox1.Image.Dispose()
+
+
+    End Sub
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    End Sub
+
+    Private Function GetChunk(ByVal bmp As Image, ByVal srcRect As Rectangle) As Bitmap
+        Dim bmpImage As New Bitmap(srcRect.Width, srcRect.Height, Imaging.PixelFormat.Format24bppRgb)
+        Dim g As Graphics = Graphics.FromImage(bmpImage)
+        ' Pixel units keep a 1:1 copy; the 24bpp target drops any alpha.
+        g.DrawImage(bmp, New Rectangle(0, 0, srcRect.Width, srcRect.Height), srcRect, GraphicsUnit.Pixel)
+        g.Dispose()
+        Return bmpImage
+    End Function
+End Class
