@@ -155,6 +155,55 @@ Public Class Form1
         Next
     End Sub
 
+    ''' <summary>
+    ''' Returns one rectangle per photo on the raw scan, in reading order, bounded by the white
+    ''' divider lines between the photos. A scan that holds no photo gives an empty list.
+    ''' </summary>
+    Public Function FindEdges(ByVal bmp As Bitmap) As List(Of Rectangle)
+        Dim list As New List(Of Rectangle)
+        FindEdgesIn(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height), list)
+        Return list
+    End Function
+
+    ''' <summary>
+    ''' Shrinks rec to the lines that are not clear dividers, then splits it at the first clear row
+    ''' (top to bottom), else at the first clear column (left to right). What no divider splits is
+    ''' one photo.
+    ''' </summary>
+    Private Sub FindEdgesIn(ByVal bmp As Bitmap, ByVal rec As Rectangle, ByVal list As List(Of Rectangle))
+        While rec.Width > 0 AndAlso TraceRectangleLeft(bmp, rec)
+            rec.X += 1 : rec.Width -= 1
+        End While
+        While rec.Width > 0 AndAlso TraceRectangleRight(bmp, New Rectangle(rec.X, rec.Y, rec.Width - 1, rec.Height))
+            rec.Width -= 1
+        End While
+        While rec.Height > 0 AndAlso TraceRectangleTop(bmp, rec)
+            rec.Y += 1 : rec.Height -= 1
+        End While
+        While rec.Height > 0 AndAlso TraceRectangleBottom(bmp, New Rectangle(rec.X, rec.Y, rec.Width, rec.Height - 1))
+            rec.Height -= 1
+        End While
+        If rec.Width <= 0 OrElse rec.Height <= 0 Then
+            Return
+        End If
+
+        For y As Integer = rec.Top + 1 To rec.Bottom - 1
+            If TraceRectangleTop(bmp, New Rectangle(rec.X, y, rec.Width, rec.Bottom - y)) Then
+                FindEdgesIn(bmp, New Rectangle(rec.X, rec.Y, rec.Width, y - rec.Y), list)
+                FindEdgesIn(bmp, New Rectangle(rec.X, y, rec.Width, rec.Bottom - y), list)
+                Return
+            End If
+        Next
+        For x As Integer = rec.Left + 1 To rec.Right - 1
+            If TraceRectangleLeft(bmp, New Rectangle(x, rec.Y, rec.Right - x, rec.Height)) Then
+                FindEdgesIn(bmp, New Rectangle(rec.X, rec.Y, x - rec.X, rec.Height), list)
+                FindEdgesIn(bmp, New Rectangle(x, rec.Y, rec.Right - x, rec.Height), list)
+                Return
+            End If
+        Next
+        list.Add(rec)
+    End Sub
+
     Public Function TraceRectangleRight(ByVal bmp As Bitmap, ByVal rec As Rectangle) As Boolean
         Dim top, bottom As Integer
 

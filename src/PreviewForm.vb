@@ -139,15 +139,15 @@ Public Class PreviewForm
         Dim month As Integer = DateTimePicker1.Value.Month()
         Dim month_string As String = MonthName(month)
         Dim day As Integer = DateTimePicker1.Value.Day()
-        low_down = low_down & "\" & month.ToString("d2") & "-" & month_string & "\"
+        low_down = low_down & Path.DirectorySeparatorChar & month.ToString("d2") & "-" & month_string & Path.DirectorySeparatorChar
         Dim day_extension As Integer = 1
         ' "d4" pads to four digits. Past 9999 the number simply gets wider.
         Dim newFileName As String = year_dir & "-" & month.ToString("d2") & "-" & day.ToString("d2") & "_" & day_extension.ToString("d4") & ".png"
-        Dim ls As String = My.Computer.FileSystem.SpecialDirectories.MyPictures() & "\" & low_down & newFileName
+        Dim ls As String = My.Computer.FileSystem.SpecialDirectories.MyPictures() & Path.DirectorySeparatorChar & low_down & newFileName
         While My.Computer.FileSystem.FileExists(ls)
             day_extension += 1
             newFileName = year_dir & "-" & month.ToString("d2") & "-" & day.ToString("d2") & "_" & day_extension.ToString("d4") & ".png"
-            ls = My.Computer.FileSystem.SpecialDirectories.MyPictures() & "\" & low_down & newFileName
+            ls = My.Computer.FileSystem.SpecialDirectories.MyPictures() & Path.DirectorySeparatorChar & low_down & newFileName
         End While
         ' The caption holds the full target path, and OK_Button_Click saves to it. The text box
         ' shows the path relative to My Pictures.
@@ -175,6 +175,55 @@ Public Class PreviewForm
             End While
             arr(j) = b
         Next i
+    End Sub
+
+    ''' <summary>
+    ''' Takes scanner dust out of the photo: each pixel gets, per colour channel, the middle value of
+    ''' its 3 x 3 neighbourhood. The border pixels stay as they are. The image before the filter is
+    ''' kept for one step of undo.
+    ''' </summary>
+    Private Sub Button_MedianFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim src As Bitmap = DirectCast(PictureBox1.Image, Bitmap)
+        Dim rect As New Rectangle(0, 0, src.Width, src.Height)
+        Dim dst As New Bitmap(src.Width, src.Height, PixelFormat.Format24bppRgb)
+
+        Dim srcData As BitmapData = src.LockBits(rect, ImageLockMode.ReadOnly, PixelFormat.Format24bppRgb)
+        Dim stride As Integer = srcData.Stride
+        Dim pixels(stride * src.Height - 1) As Byte
+        System.Runtime.InteropServices.Marshal.Copy(srcData.Scan0, pixels, 0, pixels.Length)
+        src.UnlockBits(srcData)
+
+        Dim result As Byte() = DirectCast(pixels.Clone(), Byte())
+        Dim arr(8) As Integer
+        For y As Integer = 1 To src.Height - 2
+            For x As Integer = 1 To src.Width - 2
+                For c As Integer = 0 To 2
+                    Dim n As Integer = 0
+                    For dy As Integer = -1 To 1
+                        For dx As Integer = -1 To 1
+                            arr(n) = pixels((y + dy) * stride + (x + dx) * 3 + c)
+                            n += 1
+                        Next
+                    Next
+                    InsertSort(arr, 9)
+                    result(y * stride + x * 3 + c) = CByte(arr(4))
+                Next
+            Next
+        Next
+
+        Dim dstData As BitmapData = dst.LockBits(rect, ImageLockMode.WriteOnly, PixelFormat.Format24bppRgb)
+        System.Runtime.InteropServices.Marshal.Copy(result, 0, dstData.Scan0, result.Length)
+        dst.UnlockBits(dstData)
+
+        ' The shown image becomes the undo step; an older one is dropped.
+        If (Not (m_undoBmp Is Nothing)) Then
+            m_undoBmp.Dispose()
+        End If
+        m_undoBmp = src
+        Button1.Enabled = True
+        m_didMedianCut = True
+        PictureBox1.Image = dst
+        PictureBox1.Refresh()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
