@@ -22,12 +22,18 @@ Public Class PreviewForm
     End Sub
 
     Private Sub Button_RotateCCW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_RotateCCW.Click
-        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate270FlipNone)
+        ' libgdiplus crashes when rotating a 24-bit image that has been drawn, so a copy turns.
+        Dim rotated As Image = DirectCast(PictureBox1.Image.Clone(), Image)
+        rotated.RotateFlip(RotateFlipType.Rotate270FlipNone)
+        PictureBox1.Image = rotated
         PictureBox1.Refresh()
     End Sub
 
     Private Sub Button_RotateCW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_RotateCW.Click
-        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate90FlipNone)
+        ' libgdiplus crashes when rotating a 24-bit image that has been drawn, so a copy turns.
+        Dim rotated As Image = DirectCast(PictureBox1.Image.Clone(), Image)
+        rotated.RotateFlip(RotateFlipType.Rotate90FlipNone)
+        PictureBox1.Image = rotated
         PictureBox1.Refresh()
     End Sub
 

@@ -25,6 +25,12 @@ Namespace My
             End Get
         End Property
 
+        ' Mono's settings provider writes a value still at its default as empty, which reads back
+        ' as 0001-01-01; setting it saves the date itself.
+        Private Sub MySettings_SettingsSaving(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            Me.targetDate = Me.targetDate
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("2000-01-01")> _
         Public Property targetDate() As Date
