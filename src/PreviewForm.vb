@@ -281,8 +281,9 @@ Public Class PreviewForm
 
     End Sub
 
-    Private Sub PreviewForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' PictureBox1.Image must be set when the form closes.
+    Private Sub PreviewForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' PictureBox1.Image must be set when the form closes. Mono disposes an MDI child, and drops
+        ' its image, before FormClosed, so the image is freed on FormClosing.
         PictureBox1.Image.Dispose()
     End Sub
 End Class

@@ -6,9 +6,10 @@ Public Class RawScanForm
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub RawScanForm_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub RawScanForm_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' The form owns the shown image and frees it on close; one must be assigned, and callers
-        ' must not reuse it.
+        ' must not reuse it. Mono disposes an MDI child before FormClosed, so it is freed on
+        ' FormClosing.
         PictureBox1.Image.Dispose()
 
 

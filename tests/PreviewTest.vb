@@ -66,6 +66,10 @@ Public Class PreviewTest
         preview.RadioButton1.Checked = True
         Assert.Equal(New Size(2540, 3286), preview.PictureBox1.Size)
         Assert.Equal(DockStyle.None, preview.PictureBox1.Dock)
+        Dim raise = Sub(name As String, e As MouseEventArgs) GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(preview.PictureBox1, New Object() {e})
+        raise("OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 100, 0))
+        raise("OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 50, 60, 0))
+        Assert.Equal(New Point(-50, -40), preview.Panel1.AutoScrollPosition)
         preview.RadioButton2.Checked = True
         Assert.Equal(DockStyle.Fill, preview.PictureBox1.Dock)
         preview.Close()
