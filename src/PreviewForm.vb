@@ -264,6 +264,12 @@ Public Class PreviewForm
         End If
     End Sub
 
+    Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
+        ' Under Mono, cairo keeps the unscaled 1:1 image in a shared-memory copy until the Graphics
+        ' is flushed, and without this the flush comes after the buffer is copied to the window.
+        e.Graphics.Flush()
+    End Sub
+
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
 
         If RadioButton1.Checked Then

@@ -113,4 +113,23 @@ Public Class PreviewTest
         Assert.False(Directory.Exists(Path.Combine(Pictures, "2025")))
         preview.Close()
     End Sub
+
+    <Fact>
+    Public Sub OneToOneShowsThePhotoOnScreen()
+        Dim form As Form1 = StartProgram()
+        OpenScan(form, MakeScan(New Rectangle(150, 150, 1000, 800)))
+        form.ParseRawScanToolStripMenuItem.PerformClick()
+        Dim preview As PreviewForm = DirectCast(form.ActiveMdiChild, PreviewForm)
+
+        preview.RadioButton1.Checked = True
+        Application.DoEvents()
+
+        Using screen As New Bitmap(1, 1)
+            Using g As Graphics = Graphics.FromImage(screen)
+                g.CopyFromScreen(preview.PictureBox1.PointToScreen(New Point(5, 5)), Point.Empty, screen.Size)
+            End Using
+            Assert.Equal(Color.SteelBlue.ToArgb(), screen.GetPixel(0, 0).ToArgb())
+        End Using
+        form.Close()
+    End Sub
 End Class
