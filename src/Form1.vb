@@ -49,6 +49,7 @@ Public Class Form1
             form.Show()
         Else
             ' The new bitmap replaces the shown one, so a second open reuses the same window.
+            form.PictureBox1.Image.Dispose()
             form.PictureBox1.Image = bmp
             form.PictureBox1.Refresh()
         End If
@@ -76,7 +77,7 @@ Public Class Form1
             Try
                 form.PictureBox1.Image.Save(filename, Imaging.ImageFormat.Jpeg)
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
         End If
 

@@ -25,6 +25,7 @@ Public Class PreviewForm
         ' libgdiplus crashes when rotating a 24-bit image that has been drawn, so a copy turns.
         Dim rotated As Image = DirectCast(PictureBox1.Image.Clone(), Image)
         rotated.RotateFlip(RotateFlipType.Rotate270FlipNone)
+        PictureBox1.Image.Dispose()
         PictureBox1.Image = rotated
         PictureBox1.Refresh()
     End Sub
@@ -33,6 +34,7 @@ Public Class PreviewForm
         ' libgdiplus crashes when rotating a 24-bit image that has been drawn, so a copy turns.
         Dim rotated As Image = DirectCast(PictureBox1.Image.Clone(), Image)
         rotated.RotateFlip(RotateFlipType.Rotate90FlipNone)
+        PictureBox1.Image.Dispose()
         PictureBox1.Image = rotated
         PictureBox1.Refresh()
     End Sub
@@ -62,10 +64,11 @@ Public Class PreviewForm
 
         g.DrawImage(PictureBox1.Image, New Rectangle(0, 0, _
                cbmp.Width, cbmp.Height), _
-               New Rectangle(h_margin, v_margin, _
+               New Rectangle((PictureBox1.Image.Width - ss.Width) \ 2, (PictureBox1.Image.Height - ss.Height) \ 2, _
                ss.Width, ss.Height), _
                GraphicsUnit.Pixel)
 
+        PictureBox1.Image.Dispose()
         PictureBox1.Image = cbmp
         PictureBox1.Refresh()
         g.Dispose()
@@ -112,7 +115,9 @@ Public Class PreviewForm
                     PictureBox1.Image.Save(Me.Text, ImageFormat.Png)
                 End If
             Catch ex As Exception
+                ' A failed save keeps the form open with its image and leaves the date unchanged.
                 MsgBox(ex.Message)
+                Return
             End Try
 
             ' Set global date
@@ -239,6 +244,7 @@ Public Class PreviewForm
         If (Not (m_undoBmp Is Nothing)) Then
             ' The restored image is a clone, so the undo bitmap can be disposed. Only one step is
             ' kept.
+            PictureBox1.Image.Dispose()
             PictureBox1.Image = DirectCast(m_undoBmp.Clone(), Bitmap)
             m_undoBmp.Dispose()
             m_undoBmp = Nothing

@@ -97,7 +97,7 @@ Public Class PreviewTest
     End Sub
 
     <Fact>
-    Public Sub EmptyNameIsRefusedAndNoGoesBack()
+    Public Sub EmptyNameIsRefusedAndNoOrAFailedSaveGoesBack()
         Dim preview As PreviewForm = ShowPreview(DustyPhoto(), #1/3/2025#)
 
         Dim messages As List(Of String) = AnswerMessages("No")
@@ -111,6 +111,17 @@ Public Class PreviewTest
 
         Assert.Equal("Invalid image name", messages(1))
         Assert.False(Directory.Exists(Path.Combine(Pictures, "2025")))
+
+        ' A file where the year folder should be makes the save fail.
+        Directory.CreateDirectory(Pictures)
+        File.WriteAllText(Path.Combine(Pictures, "2025"), "")
+        preview.TextBox1.Text = "2025"
+        messages = AnswerMessages("Yes", "OK")
+        preview.OK_Button.PerformClick()
+
+        Assert.Equal(2, messages.Count)
+        Assert.True(preview.Visible)
+        Assert.NotEqual(#1/3/2025#, Global.SpeedUpScanner.My.Globals.g_targetDate)
         preview.Close()
     End Sub
 

@@ -31,21 +31,29 @@ Public Class RawScanTest
         Assert.False(System.IO.File.Exists(file))
 
         OpenScan(form, MakeScan(New Rectangle(150, 150, 1000, 800)))
-        WhenShown(Of Form)(Sub(dialog)
-                               For Each c As Control In dialog.Controls
-                                   If TypeOf c Is ComboBox AndAlso DirectCast(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = file
-                               Next
-                               For Each c As Control In dialog.Controls
-                                   If c.Text = "Save" Then DirectCast(c, Button).PerformClick()
-                               Next
-                           End Sub)
-        form.SaveToolStripMenuItem.PerformClick()
+        Dim saveAs = Sub(name As String)
+                         WhenShown(Of Form)(Sub(dialog)
+                                                For Each c As Control In dialog.Controls
+                                                    If TypeOf c Is ComboBox AndAlso DirectCast(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = name
+                                                Next
+                                                For Each c As Control In dialog.Controls
+                                                    If c.Text = "Save" Then DirectCast(c, Button).PerformClick()
+                                                Next
+                                            End Sub)
+                         form.SaveToolStripMenuItem.PerformClick()
+                     End Sub
+        saveAs(file)
 
         Dim bytes As Byte() = System.IO.File.ReadAllBytes(file)
         Assert.Equal({&HFF, &HD8}, {bytes(0), bytes(1)})
         Using saved As New Bitmap(file)
             Assert.Equal(New Size(2550, 3300), saved.Size)
         End Using
+
+        ' A folder that takes no new file: the failure is shown.
+        Dim messages As List(Of String) = AnswerMessages("OK")
+        saveAs("/proc/scan.jpg")
+        Assert.Single(messages)
         form.Close()
     End Sub
 
