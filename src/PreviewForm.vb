@@ -17,7 +17,7 @@ Public Class PreviewForm
     ''' Runs on every activation, so a file saved elsewhere while this form was in the background
     ''' moves the name on to the next free number.
     ''' </summary>
-    Private Sub PreviewForm_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub PreviewForm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         UpdateFileName()
     End Sub
 
@@ -293,7 +293,7 @@ Public Class PreviewForm
 
     End Sub
 
-    Private Sub PreviewForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub PreviewForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' PictureBox1.Image must be set when the form closes. Mono disposes an MDI child, and drops
         ' its image, before FormClosed, so the image is freed on FormClosing.
         PictureBox1.Image.Dispose()
