@@ -3,10 +3,10 @@ Imports System.Drawing.Imaging
 Public Class PreviewForm
     Dim m_undoBmp As Bitmap
     Dim m_startPanPoint As Point
-    Dim m_didMedianCut As Boolean
+    Dim m_didMedianFilter As Boolean
     Dim m_didCrop As Boolean
     Dim m_fileNameChanges As Integer
-    Dim m_didNewFileName As Boolean
+    Dim m_didSelectDate As Boolean
 
     Public Sub New()
         InitializeComponent()
@@ -44,28 +44,28 @@ Public Class PreviewForm
         ' Margins in pixels, trimmed from each side. A 2550x3300 portrait image becomes 2540x3286.
         Dim h_margin As Integer = 7
         Dim v_margin As Integer = 5
-        Dim ss As Size = PictureBox1.Image.Size
+        Dim crop_size As Size = PictureBox1.Image.Size
         Dim cbmp As Bitmap
         Dim g As Graphics
 
         ' Erase a bit more from the horizontal margin
-        If ss.Width() > ss.Height() Then
-            ss.Width = (ss.Width() - (2 * h_margin))
-            ss.Height = (ss.Height() - (2 * v_margin))
+        If crop_size.Width() > crop_size.Height() Then
+            crop_size.Width = (crop_size.Width() - (2 * h_margin))
+            crop_size.Height = (crop_size.Height() - (2 * v_margin))
         Else
-            ss.Width = (ss.Width() - (2 * v_margin))
-            ss.Height = (ss.Height() - (2 * h_margin))
+            crop_size.Width = (crop_size.Width() - (2 * v_margin))
+            crop_size.Height = (crop_size.Height() - (2 * h_margin))
         End If
 
         ' 24bpp drops any alpha channel from the result.
-        cbmp = New Bitmap(ss.Width, ss.Height, Imaging.PixelFormat.Format24bppRgb)
+        cbmp = New Bitmap(crop_size.Width, crop_size.Height, Imaging.PixelFormat.Format24bppRgb)
 
         g = Graphics.FromImage(cbmp)
 
         g.DrawImage(PictureBox1.Image, New Rectangle(0, 0, _
                cbmp.Width, cbmp.Height), _
-               New Rectangle((PictureBox1.Image.Width - ss.Width) \ 2, (PictureBox1.Image.Height - ss.Height) \ 2, _
-               ss.Width, ss.Height), _
+               New Rectangle((PictureBox1.Image.Width - crop_size.Width) \ 2, (PictureBox1.Image.Height - crop_size.Height) \ 2, _
+               crop_size.Width, crop_size.Height), _
                GraphicsUnit.Pixel)
 
         PictureBox1.Image.Dispose()
@@ -83,10 +83,10 @@ Public Class PreviewForm
         If (Not m_didCrop) Then
             warning &= "No crop performed." & vbNewLine
         End If
-        If (Not m_didMedianCut) Then
+        If (Not m_didMedianFilter) Then
             warning &= "No median cut performed." & vbNewLine
         End If
-        If (Not m_didNewFileName) Then
+        If (Not m_didSelectDate) Then
             warning &= "No date selected." & vbNewLine
         End If
         If (Not (warning = "")) Then
@@ -131,7 +131,7 @@ Public Class PreviewForm
     Private Sub DateTimePicker1_DropDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker1.DropDown
         ' Only opening the calendar counts as picking a date. Changing the value without the
         ' drop-down leaves this flag False.
-        m_didNewFileName = True
+        m_didSelectDate = True
     End Sub
 
     Private Sub DateTimePicker1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker1.ValueChanged
@@ -145,25 +145,25 @@ Public Class PreviewForm
     Public Sub UpdateFileName()
 
         ' Get new file name, based on date.
-        Dim low_down As String = DateTimePicker1.Value.Year.ToString()
-        Dim year_dir As String = low_down
+        Dim relative_dir As String = DateTimePicker1.Value.Year.ToString()
+        Dim year_dir As String = relative_dir
         Dim month As Integer = DateTimePicker1.Value.Month()
         Dim month_string As String = MonthName(month)
         Dim day As Integer = DateTimePicker1.Value.Day()
-        low_down = low_down & Path.DirectorySeparatorChar & month.ToString("d2") & "-" & month_string & Path.DirectorySeparatorChar
+        relative_dir = relative_dir & Path.DirectorySeparatorChar & month.ToString("d2") & "-" & month_string & Path.DirectorySeparatorChar
         Dim day_extension As Integer = 1
         ' "d4" pads to four digits. Past 9999 the number simply gets wider.
         Dim newFileName As String = year_dir & "-" & month.ToString("d2") & "-" & day.ToString("d2") & "_" & day_extension.ToString("d4") & ".png"
-        Dim ls As String = My.Computer.FileSystem.SpecialDirectories.MyPictures() & Path.DirectorySeparatorChar & low_down & newFileName
-        While My.Computer.FileSystem.FileExists(ls)
+        Dim full_path As String = My.Computer.FileSystem.SpecialDirectories.MyPictures() & Path.DirectorySeparatorChar & relative_dir & newFileName
+        While My.Computer.FileSystem.FileExists(full_path)
             day_extension += 1
             newFileName = year_dir & "-" & month.ToString("d2") & "-" & day.ToString("d2") & "_" & day_extension.ToString("d4") & ".png"
-            ls = My.Computer.FileSystem.SpecialDirectories.MyPictures() & Path.DirectorySeparatorChar & low_down & newFileName
+            full_path = My.Computer.FileSystem.SpecialDirectories.MyPictures() & Path.DirectorySeparatorChar & relative_dir & newFileName
         End While
         ' The caption holds the full target path, and OK_Button_Click saves to it. The text box
         ' shows the path relative to My Pictures.
-        Me.Text = ls
-        TextBox1.Text = low_down & newFileName
+        Me.Text = full_path
+        TextBox1.Text = relative_dir & newFileName
 
     End Sub
 
@@ -232,7 +232,7 @@ Public Class PreviewForm
         End If
         m_undoBmp = src
         Button1.Enabled = True
-        m_didMedianCut = True
+        m_didMedianFilter = True
         PictureBox1.Image = dst
         PictureBox1.Refresh()
     End Sub
