@@ -49,12 +49,12 @@ Public Class PreviewForm
         Dim g As Graphics
 
         ' Erase a bit more from the horizontal margin
-        If crop_size.Width() > crop_size.Height() Then
-            crop_size.Width = (crop_size.Width() - (2 * h_margin))
-            crop_size.Height = (crop_size.Height() - (2 * v_margin))
+        If crop_size.Width > crop_size.Height Then
+            crop_size.Width = crop_size.Width - 2 * h_margin
+            crop_size.Height = crop_size.Height - 2 * v_margin
         Else
-            crop_size.Width = (crop_size.Width() - (2 * v_margin))
-            crop_size.Height = (crop_size.Height() - (2 * h_margin))
+            crop_size.Width = crop_size.Width - 2 * v_margin
+            crop_size.Height = crop_size.Height - 2 * h_margin
         End If
 
         ' 24bpp drops any alpha channel from the result.
@@ -80,22 +80,22 @@ Public Class PreviewForm
     ''' </summary>
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim warning As String = ""
-        If (Not m_didCrop) Then
+        If Not m_didCrop Then
             warning &= "No crop performed." & vbNewLine
         End If
-        If (Not m_didMedianFilter) Then
+        If Not m_didMedianFilter Then
             warning &= "No median cut performed." & vbNewLine
         End If
-        If (Not m_didSelectDate) Then
+        If Not m_didSelectDate Then
             warning &= "No date selected." & vbNewLine
         End If
-        If (Not (warning = "")) Then
-            If (MessageBox.Show(warning & "Are you sure you want to save this image?", "What?", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No) Then
+        If warning <> "" Then
+            If MessageBox.Show(warning & "Are you sure you want to save this image?", "What?", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                 Return
             End If
         End If
 
-        If (TextBox1.Text = "") Then
+        If TextBox1.Text = "" Then
             MessageBox.Show("Invalid image name", "Error", MessageBoxButtons.OK)
         Else
             Try
@@ -147,18 +147,18 @@ Public Class PreviewForm
         ' Get new file name, based on date.
         Dim relative_dir As String = DateTimePicker1.Value.Year.ToString()
         Dim year_dir As String = relative_dir
-        Dim month As Integer = DateTimePicker1.Value.Month()
+        Dim month As Integer = DateTimePicker1.Value.Month
         Dim month_string As String = MonthName(month)
-        Dim day As Integer = DateTimePicker1.Value.Day()
+        Dim day As Integer = DateTimePicker1.Value.Day
         relative_dir = relative_dir & Path.DirectorySeparatorChar & month.ToString("d2") & "-" & month_string & Path.DirectorySeparatorChar
         Dim day_extension As Integer = 1
         ' "d4" pads to four digits. Past 9999 the number simply gets wider.
         Dim newFileName As String = year_dir & "-" & month.ToString("d2") & "-" & day.ToString("d2") & "_" & day_extension.ToString("d4") & ".png"
-        Dim full_path As String = My.Computer.FileSystem.SpecialDirectories.MyPictures() & Path.DirectorySeparatorChar & relative_dir & newFileName
+        Dim full_path As String = My.Computer.FileSystem.SpecialDirectories.MyPictures & Path.DirectorySeparatorChar & relative_dir & newFileName
         While My.Computer.FileSystem.FileExists(full_path)
             day_extension += 1
             newFileName = year_dir & "-" & month.ToString("d2") & "-" & day.ToString("d2") & "_" & day_extension.ToString("d4") & ".png"
-            full_path = My.Computer.FileSystem.SpecialDirectories.MyPictures() & Path.DirectorySeparatorChar & relative_dir & newFileName
+            full_path = My.Computer.FileSystem.SpecialDirectories.MyPictures & Path.DirectorySeparatorChar & relative_dir & newFileName
         End While
         ' The caption holds the full target path, and OK_Button_Click saves to it. The text box
         ' shows the path relative to My Pictures.
@@ -180,9 +180,9 @@ Public Class PreviewForm
             Dim j As Integer = i
             Dim b As Integer = arr(i)
 
-            While ((j > 0) AndAlso (arr(j - 1) > b))
+            While j > 0 AndAlso arr(j - 1) > b
                 arr(j) = arr(j - 1)
-                j = (j - 1)
+                j = j - 1
             End While
             arr(j) = b
         Next i
@@ -227,7 +227,7 @@ Public Class PreviewForm
         dst.UnlockBits(dstData)
 
         ' The shown image becomes the undo step; an older one is dropped.
-        If (Not (m_undoBmp Is Nothing)) Then
+        If m_undoBmp IsNot Nothing Then
             m_undoBmp.Dispose()
         End If
         m_undoBmp = src
@@ -241,7 +241,7 @@ Public Class PreviewForm
 
         ' Only one step of undo
 
-        If (Not (m_undoBmp Is Nothing)) Then
+        If m_undoBmp IsNot Nothing Then
             ' The restored image is a clone, so the undo bitmap can be disposed. Only one step is
             ' kept.
             PictureBox1.Image.Dispose()
@@ -253,20 +253,20 @@ Public Class PreviewForm
     End Sub
 
     Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
-        m_startPanPoint = e.Location()
+        m_startPanPoint = e.Location
     End Sub
 
     Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
-        If (e.Button() = System.Windows.Forms.MouseButtons.Left) Then
+        If e.Button = System.Windows.Forms.MouseButtons.Left Then
             ' Pan offsets are measured from the mouse-down point. The AutoScrollPosition getter
             ' returns negative values and the setter takes positive ones, so subtracting the
             ' current position gives the new scroll offset.
-            Dim deltaX As Integer = (m_startPanPoint.X() - e.X())
-            Dim deltaY As Integer = (m_startPanPoint.Y() - e.Y())
+            Dim deltaX As Integer = m_startPanPoint.X - e.X
+            Dim deltaY As Integer = m_startPanPoint.Y - e.Y
             ' Panel1 only scrolls while PictureBox1 is undocked and at full image size, as in 1:1
             ' mode.
-            Panel1.AutoScrollPosition = New Point((deltaX - Panel1.AutoScrollPosition.X()), _
-               (deltaY - Panel1.AutoScrollPosition.Y()))
+            Panel1.AutoScrollPosition = New Point(deltaX - Panel1.AutoScrollPosition.X, _
+               deltaY - Panel1.AutoScrollPosition.Y)
         End If
     End Sub
 
