@@ -222,7 +222,7 @@ Public Class Form1
         ' the image.
         bottom = rec.Bottom : If bottom > bmp.Height - 1 Then bottom = bmp.Height - 1
 
-        Dim goodCount As Integer
+        Dim nonWhiteCount As Integer
         ' Every fifth row is sampled, with the clamped top and bottom rows included.
         For i As Integer = top To bottom Step 5
             Dim px As Color = bmp.GetPixel(rec.Right, i)
@@ -230,9 +230,9 @@ Public Class Form1
             ' count, and more than 10 of them means the line is not clear. A 500-pixel edge gives
             ' 101 samples, so up to 10 may be off-white.
             If Not (px.R >= 255 AndAlso px.G >= 255 AndAlso px.B >= 255) Then
-                goodCount = goodCount + 1
+                nonWhiteCount = nonWhiteCount + 1
 
-                If goodCount > 10 Then
+                If nonWhiteCount > 10 Then
                     Return False
                 End If
             End If
@@ -253,13 +253,13 @@ Public Class Form1
         top = rec.Top : If top < 0 Then top = 0
         bottom = rec.Bottom : If bottom > bmp.Height - 1 Then bottom = bmp.Height - 1
 
-        Dim goodCount As Integer
+        Dim nonWhiteCount As Integer
         For i As Integer = top To bottom Step 5
             Dim px As Color = bmp.GetPixel(rec.Left, i)
             If Not (px.R >= 255 AndAlso px.G >= 255 AndAlso px.B >= 255) Then
-                goodCount = goodCount + 1
+                nonWhiteCount = nonWhiteCount + 1
 
-                If goodCount > 10 Then
+                If nonWhiteCount > 10 Then
                     Return False
                 End If
             End If
@@ -279,13 +279,13 @@ Public Class Form1
         left = rec.Left : If left <= 0 Then left = 50
         right = rec.Right : If right >= bmp.Width - 1 Then right = bmp.Width - 51
 
-        Dim goodCount As Integer
+        Dim nonWhiteCount As Integer
         For i As Integer = left To right Step 5
             Dim px As Color = bmp.GetPixel(i, rec.Top)
             If Not (px.R >= 255 AndAlso px.G >= 255 AndAlso px.B >= 255) Then
-                goodCount = goodCount + 1
+                nonWhiteCount = nonWhiteCount + 1
 
-                If goodCount > 10 Then
+                If nonWhiteCount > 10 Then
                     Return False
                 End If
             End If
@@ -306,13 +306,13 @@ Public Class Form1
         left = rec.Left : If left <= 0 Then left = 50
         right = rec.Right : If right >= bmp.Width - 1 Then right = bmp.Width - 51
 
-        Dim goodCount As Integer
+        Dim nonWhiteCount As Integer
         For i As Integer = left To right Step 5
             Dim px As Color = bmp.GetPixel(i, rec.Bottom)
             If Not (px.R >= 255 AndAlso px.G >= 255 AndAlso px.B >= 255) Then
-                goodCount = goodCount + 1
+                nonWhiteCount = nonWhiteCount + 1
 
-                If goodCount > 10 Then
+                If nonWhiteCount > 10 Then
                     Return False
                 End If
             End If
